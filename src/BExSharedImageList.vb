@@ -806,6 +806,7 @@ Public NotInheritable Class BExSharedImageList
         ' access to a shared member then fails with a TypeInitializationException, and the class
         ' stays unusable for the rest of the application domain.
         FillImageList()
+        Check()
         psSmallImageList = New ImageList
         ' Fuchsia pixels in the loaded bitmaps are drawn transparent by this list.
         psSmallImageList.TransparentColor = Color.Fuchsia
@@ -1986,7 +1987,7 @@ Public NotInheritable Class BExSharedImageList
                 ' Key 0 is skipped, so 0 is never returned as a found match. A name stored only
                 ' under index 0 is reported as not found. This keeps 0 free to serve as the
                 ' not-found result.
-                If (Not lKey = 0) AndAlso (Not psFileNames.Item(lKey) Is Nothing) AndAlso CStr(psFileNames.Item(lKey)).Equals(iFileName) Then
+                If (Not lKey = 0) AndAlso (Not FileName(lKey) Is Nothing) AndAlso FileName(lKey).Equals(iFileName) Then
                     iFound = True
                     Return lKey
                 End If

@@ -50,6 +50,19 @@ Public Class BExSharedImageListTests
     End Sub
 
     <Fact>
+    Public Sub ImageIndexFindsBuiltInNamesAndMissesUnknownOnes()
+        Dim lFound As Boolean
+        Assert.Equal(CInt(BExSharedImageList.BExImage.OT_QUERY), BExSharedImageList.ImageIndex("OT_QUERY.bmp", lFound))
+        Assert.True(lFound)
+        Assert.Equal(0, BExSharedImageList.ImageIndex("NO_SUCH_NAME.bmp", lFound))
+        Assert.False(lFound)
+        Dim lCount As Integer = BExSharedImageList.SmallImageList.Images.Count
+        Assert.Equal(CInt(BExSharedImageList.BExImage.OT_QUERY), BExSharedImageList.ImageListIndexOrLoadFromFile("OT_QUERY.bmp"))
+        Assert.Equal(lCount, BExSharedImageList.SmallImageList.Images.Count)
+        Assert.Equal(lCount, BExSharedImageList.LargeImageList.Images.Count)
+    End Sub
+
+    <Fact>
     Public Sub EveryCursorMemberHasACursor()
         For Each lCursor As BExSharedImageList.BExCursor In [Enum].GetValues(GetType(BExSharedImageList.BExCursor))
             Assert.NotNull(BExSharedImageList.Cursor(lCursor))
