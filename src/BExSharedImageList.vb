@@ -1342,8 +1342,8 @@ Public NotInheritable Class BExSharedImageList
         ' new icon concept needs this icon to be used.
         AddImageToImageList(BExImage.XLA_WorkbookIcon, "WorkbookIcon.bmp")
         AddImageToImageList(BExImage.XLA_NewWorkbook, "New.gif")
-        AddImageToImageList(BExImage.XLA_NEW, "CMD_RENAME.gif")
-        AddImageToImageList(BExImage.XLA_RENAME, "TLB_STD_NEW.bmp")
+        AddImageToImageList(BExImage.XLA_NEW, "TLB_STD_NEW.bmp")
+        AddImageToImageList(BExImage.XLA_RENAME, "CMD_RENAME.gif")
         AddImageToImageList(BExImage.XLA_Toggle_Tech, "CMD_TOGGLE_KEYTEXT_DISPLAY.bmp")
         AddImageToImageList(BExImage.XLA_ENUM_4, "OT_DUMMY.bmp")
         AddImageToImageList(BExImage.XLA_ENUM_5, "OT_DUMMY.bmp")
@@ -1586,7 +1586,7 @@ Public NotInheritable Class BExSharedImageList
     ''' ---------------------------------------------------------------------------------------------
     ''' <summary>
     ''' Proofs by System reflection that all enum elements exist and are loaded to
-    ''' <c>psOrderedSmallImageList</c> and <c>psOrderedSmallImageList</c>.<br/>
+    ''' <c>psOrderedSmallImageList</c> and <c>psOrderedLargeImageList</c>.<br/>
     ''' The user will be informed if any images from the enum element are not in the
     ''' dictionaries. Define enum incomplete (which would be no problem) and ship at least 2
     ''' images incomplete will lead to an exception during development.
@@ -1614,7 +1614,7 @@ Public NotInheritable Class BExSharedImageList
         lEnum = System.Enum.GetValues(lEnumRef).GetEnumerator()
         While lEnum.MoveNext()
             lEnumElement = lEnum.Current
-            If Not psOrderedSmallImageList.Contains(lEnumElement) Then
+            If Not psOrderedLargeImageList.Contains(lEnumElement) Then
                 Throw New Exception(CType(lEnumElement, BExImage).ToString() + " is not contained in the image list!")
             End If
         End While
@@ -2033,12 +2033,16 @@ Public NotInheritable Class BExSharedImageList
         ' Image(iImage) decodes a fresh copy from the embedded resource. Each call therefore
         ' starts from the original picture, never from an earlier repaint, and never from what the
         ' ImageList currently shows.
-        Dim lImg As Image = CType(Image(iImage).Clone, Image)
+        Dim lSource As Image = Image(iImage)
+        Dim lImg As Image = CType(lSource.Clone, Image)
         'Beobachtung: Der Hintergrund eines qv.-Icon ist: 
         '2. Farbbereich: Z.12 : X.1 bis X.14 
         '3. Farbbereich: Z.0 UND Z.15 
         '('1. Farbbereich' wäre die nicht einfarbige Umrandung)
         lBmp = New Bitmap(lImg)
+        ' The new bitmap is a copy, so the decoded picture and its clone are released here.
+        lImg.Dispose()
+        lSource.Dispose()
         ' Rows 12 to 15 are the last four rows of a 16-pixel-high icon. In them, columns 1 to 14
         ' get the new color (4 × 14 = 56 pixels), and columns 0 and 15 become transparent (4 × 2 =
         ' 8 pixels). Images narrower or shorter than 16 pixels make SetPixel throw an
@@ -2076,12 +2080,16 @@ Public NotInheritable Class BExSharedImageList
         ' This overload works only where FileName(iImageIndex) names an embedded resource. For an
         ' image loaded from a file, or an unknown index, there is no resource stream and creating
         ' the image throws.
-        Dim lImg As Image = CType(Image(iImageIndex).Clone, Image)
+        Dim lSource As Image = Image(iImageIndex)
+        Dim lImg As Image = CType(lSource.Clone, Image)
         'Beobachtung: Der Hintergrund eines qv.-Icon ist: 
         '2. Farbbereich: Z.12 : X.1 bis X.14 
         '3. Farbbereich: Z.0 UND Z.15 
         '('1. Farbbereich' wäre die nicht einfarbige Umrandung)
         lBmp = New Bitmap(lImg)
+        ' The new bitmap is a copy, so the decoded picture and its clone are released here.
+        lImg.Dispose()
+        lSource.Dispose()
         ' Same region as the enum overload: rows 12 to 15, columns 1 to 14 recolored, columns 0
         ' and 15 made transparent. The source must be at least 16 by 16 pixels.
         For i As Integer = 12 To 15
@@ -2301,8 +2309,10 @@ Public NotInheritable Class BExSharedImageList
         Else
             Try
                 ' No transparent color is passed, so the bitmap's pixels go into the icon
-                ' unchanged.
-                lIcon = Bitmap2Icon(New Bitmap(lFileName))
+                ' unchanged. The icon is a copy, so the bitmap is disposed to release the file.
+                Using lBitmap As New Bitmap(lFileName)
+                    lIcon = Bitmap2Icon(lBitmap)
+                End Using
 
             Catch e As Exception
                 ' nix MachMa

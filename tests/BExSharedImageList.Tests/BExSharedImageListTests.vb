@@ -40,6 +40,8 @@ Public Class BExSharedImageListTests
         Assert.Equal("OT_QUERY.bmp", BExSharedImageList.FileName(BExSharedImageList.BExImage.OT_QUERY))
         Assert.Equal("OT_QUERY.bmp", BExSharedImageList.FileName(CInt(BExSharedImageList.BExImage.OT_QUERY)))
         Assert.Equal("OT_DUMMY.bmp", BExSharedImageList.FileName(0))
+        Assert.Equal("TLB_STD_NEW.bmp", BExSharedImageList.FileName(BExSharedImageList.BExImage.XLA_NEW))
+        Assert.Equal("CMD_RENAME.gif", BExSharedImageList.FileName(BExSharedImageList.BExImage.XLA_RENAME))
         Assert.Equal(New Size(16, 16), BExSharedImageList.Image(BExSharedImageList.BExImage.WAD_ABSENCE).Size)
         Assert.Equal(New Size(16, 16), BExSharedImageList.Image(CInt(BExSharedImageList.BExImage.OT_QUERY)).Size)
         Dim lExpected As New MemoryStream, lActual As New MemoryStream
