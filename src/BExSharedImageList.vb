@@ -1637,22 +1637,22 @@ Public NotInheritable Class BExSharedImageList
         ' 0 to Count-1. The new key then equals the position that Images.Add gives the image in
         ' the ImageList. With N built-in values (keys 0 to N-1), the first file image gets key N
         ' and ImageList index N.
-        Dim pi As Integer = psOrderedSmallImageList.Count
+        Dim lKey As Integer = psOrderedSmallImageList.Count
 
-        psOrderedSmallImageList.Add(pi, iImage)
+        psOrderedSmallImageList.Add(lKey, iImage)
         ' This overload writes straight into the ImageLists. It can only run after the shared
         ' constructor has created them, which is why FillImageList never calls it.
         psSmallImageList.Images.Add(iImage)
 
         ' The large key is recomputed. It equals the small key only while both ordered lists hold
         ' the same number of entries.
-        pi = psOrderedLargeImageList.Count
-        psOrderedLargeImageList.Add(pi, iImage)
+        lKey = psOrderedLargeImageList.Count
+        psOrderedLargeImageList.Add(lKey, iImage)
         psLargeImageList.Images.Add(iImage)
         ' The file name is stored under an Integer key, unlike the enum overload, which stores it
         ' under a boxed BExImage. FileName(Integer) and ImageIndex both have to handle the two key
         ' forms living side by side in this table.
-        psFileNames.Add(pi, iName)
+        psFileNames.Add(lKey, iName)
     End Sub
 
     ''' ---------------------------------------------------------------------------------------------
