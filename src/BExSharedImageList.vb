@@ -1820,13 +1820,11 @@ Public NotInheritable Class BExSharedImageList
     ''' ---------------------------------------------------------------------------------------------
     Public Shared ReadOnly Property ImageStream(ByVal iIndex As Integer) As System.IO.Stream
         Get
-            Dim lAsm As Assembly
-            lAsm = System.Reflection.Assembly.GetExecutingAssembly
             ' For an index loaded from a file, the stored name is a file path rather than a
             ' manifest resource name, so the stream comes back as Nothing. For an index with no
             ' stored name, GetManifestResourceStream receives Nothing and throws an
             ' ArgumentNullException.
-            Return lAsm.GetManifestResourceStream(FileName(iIndex))
+            Return System.Reflection.Assembly.GetExecutingAssembly.GetManifestResourceStream(FileName(iIndex))
         End Get
     End Property
 
@@ -2122,10 +2120,10 @@ Public NotInheritable Class BExSharedImageList
     Public Shared Function Image2Icon(ByVal iImg As Image) As Icon
         ' The clone keeps the caller's image unchanged. The cast to Bitmap throws an
         ' InvalidCastException for an Image that is not a Bitmap, such as a Metafile.
-        Dim lBmp As Bitmap = CType(CType(iImg, Image).Clone, Bitmap)
+        Dim lBmp As Bitmap = CType(iImg.Clone, Bitmap)
         ' Icon.FromHandle does not take ownership of the handle made by GetHicon. Disposing the
         ' returned Icon leaves that GDI icon handle alive.
-        Return CType(System.Drawing.Icon.FromHandle(lBmp.GetHicon), Icon)
+        Return System.Drawing.Icon.FromHandle(lBmp.GetHicon)
     End Function
 
 
@@ -2141,7 +2139,7 @@ Public NotInheritable Class BExSharedImageList
     ''' means null color.</remarks>
     ''' ---------------------------------------------------------------------------------------------
     Public Shared Function Image2Icon(ByVal iImg As Image, ByVal iTransparentColor As Color) As Icon
-        Dim lBmp As Bitmap = CType(CType(iImg, Image).Clone, Bitmap)
+        Dim lBmp As Bitmap = CType(iImg.Clone, Bitmap)
         ' Color.Empty, the default Color value, means no transparency is applied.
         ' Color.Transparent is a named color whose IsEmpty is False, so passing it does call
         ' MakeTransparent.
@@ -2150,7 +2148,7 @@ Public NotInheritable Class BExSharedImageList
             ' colors.
             lBmp.MakeTransparent(iTransparentColor)
         End If
-        Return CType(System.Drawing.Icon.FromHandle(lBmp.GetHicon), Icon)
+        Return System.Drawing.Icon.FromHandle(lBmp.GetHicon)
     End Function
 
     ''' ---------------------------------------------------------------------------------------------
@@ -2172,8 +2170,7 @@ Public NotInheritable Class BExSharedImageList
         End If
         ' The handle from GetHicon is not owned by the returned Icon. Disposing the Icon leaves
         ' the handle alive.
-        Dim Handle As Icon = System.Drawing.Icon.FromHandle(iBmp.GetHicon)
-        Return Handle
+        Return System.Drawing.Icon.FromHandle(iBmp.GetHicon)
 
     End Function
 
@@ -2202,8 +2199,7 @@ Public NotInheritable Class BExSharedImageList
     Public Overloads Shared Function Bitmap2Icon(ByVal iBmp As Bitmap) As Icon
         ' No color is made transparent here. A Fuchsia background, which the ImageLists hide,
         ' shows up in the icon.
-        Dim Handle As Icon = Icon.FromHandle(iBmp.GetHicon())
-        Return Handle
+        Return Icon.FromHandle(iBmp.GetHicon())
     End Function
 
 
