@@ -1969,6 +1969,7 @@ Public NotInheritable Class BExSharedImageList
     ''' ---------------------------------------------------------------------------------------------
     Public Shared Function ImageIndex(ByVal iFileName As String, Optional ByRef iFound As Boolean = False) As Integer
         Dim lKey As Integer
+        Dim lName As String
         Dim lEnum As IEnumerator
 
         ' ContainsValue scans all values with String.Equals, so a match needs exactly the same
@@ -1985,7 +1986,8 @@ Public NotInheritable Class BExSharedImageList
                 ' Key 0 is skipped, so 0 is never returned as a found match. A name stored only
                 ' under index 0 is reported as not found. This keeps 0 free to serve as the
                 ' not-found result.
-                If (Not lKey = 0) AndAlso (Not FileName(lKey) Is Nothing) AndAlso FileName(lKey).Equals(iFileName) Then
+                lName = FileName(lKey)
+                If (Not lKey = 0) AndAlso (Not lName Is Nothing) AndAlso lName.Equals(iFileName) Then
                     iFound = True
                     Return lKey
                 End If
